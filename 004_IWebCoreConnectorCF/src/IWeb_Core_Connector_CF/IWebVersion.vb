@@ -1,0 +1,49 @@
+Imports System.Text.RegularExpressions
+Imports IWeb_Core_Connector_CF.IWeb
+
+Namespace IWeb_Core_Connector_CF
+Public Class IWebVersion
+
+    Public Shared Function GetVersion() As IWebVersion_Info
+        Using ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWeb.WebCoreServiceClient)("CoreService")
+
+            Dim VerInfoTmp As New IWebVersion_Info
+
+            VerInfoTmp.VersionName = ws.GetVersion(IWebAuthentication.AttachCredentials)
+            ' Only digits survive, so "1.2.3" gives "123".
+            VerInfoTmp.VersionNumber = (Regex.Replace(VerInfoTmp.VersionName, "\D", ""))
+
+            Return VerInfoTmp
+
+        End Using
+    End Function
+
+    Public Shared Function CheckVersion(ByVal VersionToCheck As Integer) As Boolean
+
+        Dim ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWeb.WebCoreServiceClient)("CoreService")
+
+        Try
+
+            ' Any exception below leaves this False, so an empty or too long digit string reports
+            ' False.
+            CheckVersion = False
+
+            ' True when the server number is at least VersionToCheck: server "1.2.3" gives 123, so
+            ' 124 returns False and 123 returns True.
+            If VersionToCheck > CInt(Regex.Replace(ws.GetVersion(IWebAuthentication.AttachCredentials), "\D", "")) Then
+                Return False
+            Else
+                Return True
+            End If
+
+        Catch ex As Exception
+            CheckVersion = False
+        Finally
+            If (ws IsNot Nothing) Then
+                DirectCast(ws, IDisposable).Dispose()
+            End If
+        End Try
+
+    End Function
+End Class
+End Namespace
