@@ -1,0 +1,8 @@
+namespace DotNetNuke.Modules.IWebCF;
+
+
+/// <summary>
+/// Marks a folder description sent to service clients.
+/// </summary>
+public interface IWebFolderInfo {
+}
