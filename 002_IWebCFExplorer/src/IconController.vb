@@ -3,7 +3,7 @@ Namespace IWebCFExplorer
     ''' Resolves a file extension to a .gif in the Icons folder beside the executable.
     ''' </summary>
     Public Class IconController
-        Private Shared defaultIcon As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Icons\missing.gif")
+        Private Shared defaultIcon As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Icons", "missing.gif")
         Dim imageDirectory As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "Icons")
         Public Function GetImageByExt(ByVal ext As String) As Image
             Dim imagePath As String = ""

@@ -6,7 +6,7 @@ Imports System.Runtime.Serialization
 Imports System.ServiceModel
 Imports System.Collections.Generic
 
-Namespace IWeb_Core_Connector_CF.IWeb
+Namespace IWebCFExplorer.IWebCF
     
     ''' <summary>
     ''' Sent as a SOAP header with each call. Name and namespace must match the server's contract
