@@ -6,4 +6,5 @@ dotnet build IWebCF.slnx
 XUNIT="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 xvfb-run -a mono "$XUNIT" \
     001_DotNetNukeModulesIWebCF/tests/bin/Debug/net48/DotNetNukeModulesIWebCF.Tests.dll \
-    -parallel none
+    002_IWebCFExplorer/tests/bin/Debug/net48/IWebCFExplorer.Tests.dll \
+    -parallel none -noshadow

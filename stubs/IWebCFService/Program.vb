@@ -26,6 +26,13 @@ Public Module Program
         Dim hosts As New List(Of ServiceHost)
         For Each contract As Type In New Type() {GetType(IWebCoreService), GetType(IWebFileManager), GetType(IWebFileTransferManager)}
             Dim host As New ServiceHost(service)
+            ' Faults carry the service's own message to the client.
+            Dim debug As Description.ServiceDebugBehavior = host.Description.Behaviors.Find(Of Description.ServiceDebugBehavior)()
+            If debug Is Nothing Then
+                debug = New Description.ServiceDebugBehavior()
+                host.Description.Behaviors.Add(debug)
+            End If
+            debug.IncludeExceptionDetailInFaults = True
             host.AddServiceEndpoint(contract, binding, baseAddress & If(contract Is GetType(IWebCoreService), "CoreService", contract.Name) & ".svc")
             host.Open()
             hosts.Add(host)
