@@ -7,4 +7,5 @@ XUNIT="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools
 xvfb-run -a mono "$XUNIT" \
     001_DotNetNukeModulesIWebCF/tests/bin/Debug/net48/DotNetNukeModulesIWebCF.Tests.dll \
     002_IWebCFExplorer/tests/bin/Debug/net48/IWebCFExplorer.Tests.dll \
+    004_IWebCoreConnectorCF/tests/bin/Debug/net48/IWebCoreConnectorCF.Tests.dll \
     -parallel none -noshadow

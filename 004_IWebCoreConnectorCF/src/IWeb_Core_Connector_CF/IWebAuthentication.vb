@@ -1,4 +1,4 @@
-Imports IWeb_Core_Connector_CF.IWeb
+Imports IWebCFExplorer.IWebCF
 
 Namespace IWeb_Core_Connector_CF
 Public Class IWebAuthentication

@@ -1,11 +1,11 @@
 Imports System.Text.RegularExpressions
-Imports IWeb_Core_Connector_CF.IWeb
+Imports IWebCFExplorer.IWebCF
 
 Namespace IWeb_Core_Connector_CF
 Public Class IWebVersion
 
     Public Shared Function GetVersion() As IWebVersion_Info
-        Using ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWeb.WebCoreServiceClient)("CoreService")
+        Using ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWebCFExplorer.IWebCF.WebCoreServiceClient)("CoreService")
 
             Dim VerInfoTmp As New IWebVersion_Info
 
@@ -20,7 +20,7 @@ Public Class IWebVersion
 
     Public Shared Function CheckVersion(ByVal VersionToCheck As Integer) As Boolean
 
-        Dim ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWeb.WebCoreServiceClient)("CoreService")
+        Dim ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWebCFExplorer.IWebCF.WebCoreServiceClient)("CoreService")
 
         Try
 
