@@ -37,8 +37,9 @@ Namespace IWebCFExplorer
             Catch ex As Exception
                 result = ex.Message
             End Try
-            presenter.SetStatus(result.ToString, result.ToString <> "Connected.")
-            If result.ToString = "Connected." Then
+            Dim connected As Boolean = (result.ToString = "Connected.")
+            presenter.SetStatus(result.ToString, Not connected)
+            If connected Then
                 presenter.PopulateRootFolders()
             End If
         End Sub
