@@ -66,6 +66,8 @@ Namespace IWebCFExplorer
                         ' parent folders and does nothing if they already exist.
                         System.IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(args.FileName))
                         File.WriteAllBytes(args.FileName, fileBytes)
+                    Else
+                        Throw New IOException(String.Format("No data was received for {0}", args.FileName))
                     End If
                 End Using
                 args.Status = String.Format("File saved to {0}", args.FileName)
@@ -148,31 +150,32 @@ Namespace IWebCFExplorer
             RaiseEvent FileUploading(Me, args)
 
             Try
-                Dim fs As New FileStream(args.FileName, FileMode.Open, FileAccess.Read)
-                Using wfm As IWebCF.WebFileManagerClient = Factory.GetProxy(Of IWebCF.WebFileManagerClient)("IWebFileManager")
+                Using fs As New FileStream(args.FileName, FileMode.Open, FileAccess.Read)
+                    Using wfm As IWebCF.WebFileManagerClient = Factory.GetProxy(Of IWebCF.WebFileManagerClient)("IWebFileManager")
 
-                    Dim requestLength As Long = wfm.GetMaxRequestLength(args.Header)
-                    ' The size is in kilobytes and is compared directly against requestLength. For
-                    ' example, a 3,145,728-byte file gives 3072.
-                    Dim fileSize As Double = New IO.FileInfo(args.FileName).Length / 1024
-                    If fileSize > requestLength Then
-                        ' requestLength / 1024 is shown as megabytes. For example, 4096 is shown
-                        ' as "4.00MB".
-                        args.Status = "File too large maximum request length is: " & (requestLength / 1024).ToString("0.00") & "MB"
-                        args.HasError = True
-                    Else
-                        ' The whole file is read into memory because the transfer service takes
-                        ' the content as a single byte array.
-                        Dim fileBytes() As Byte = System.IO.File.ReadAllBytes(args.FileName)
+                        Dim requestLength As Long = wfm.GetMaxRequestLength(args.Header)
+                        ' The size is in kilobytes and is compared directly against requestLength. For
+                        ' example, a 3,145,728-byte file gives 3072.
+                        Dim fileSize As Double = New IO.FileInfo(args.FileName).Length / 1024
+                        If fileSize > requestLength Then
+                            ' requestLength / 1024 is shown as megabytes. For example, 4096 is shown
+                            ' as "4.00MB".
+                            args.Status = "File too large maximum request length is: " & (requestLength / 1024).ToString("0.00") & "MB"
+                            args.HasError = True
+                        Else
+                            ' The whole file is read into memory because the transfer service takes
+                            ' the content as a single byte array.
+                            Dim fileBytes() As Byte = System.IO.File.ReadAllBytes(args.FileName)
 
-                        ' Service call.
-                        Using wftm As IWebCF.WebFileTransferManagerClient = Factory.GetProxy(Of IWebCF.WebFileTransferManagerClient)("IWebFileTransferManager")
+                            ' Service call.
+                            Using wftm As IWebCF.WebFileTransferManagerClient = Factory.GetProxy(Of IWebCF.WebFileTransferManagerClient)("IWebFileTransferManager")
 
-                            wftm.UploadFile(args.Header, fileBytes, args.FileName, args.FolderId)
-                        End Using
-                        args.HasError = False
-                        args.Status = String.Format("Uploaded {0}", args.FileName)
-                    End If
+                                wftm.UploadFile(args.Header, fileBytes, args.FileName, args.FolderId)
+                            End Using
+                            args.HasError = False
+                            args.Status = String.Format("Uploaded {0}", args.FileName)
+                        End If
+                    End Using
                 End Using
             Catch ex As WebException
                 ' Transport failures are turned into short messages for the interface. Any

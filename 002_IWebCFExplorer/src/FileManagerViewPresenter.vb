@@ -200,9 +200,10 @@ Namespace IWebCFExplorer
                 Dim parentFolderId As Integer = e.FolderId
                 If View.FolderTreeView.Nodes.Count > 0 Then
                     ' A negative id resolves to the root node itself; otherwise the tree under the
-                    ' root is searched depth-first.
+                    ' root is searched depth-first. A reply for a node no longer in the tree is
+                    ' dropped.
                     Dim parentFolder As TreeNode = GetTreeNodeByFolderId(View.FolderTreeView.Nodes(0), parentFolderId)
-                    AddChildFolderNodes(parentFolder, e.Folders)
+                    If parentFolder IsNot Nothing Then AddChildFolderNodes(parentFolder, e.Folders)
                 Else
                     ' An empty tree means there is no root yet, so one is built the same way as in
                     ' PopulateRootFolders before the children are attached.
@@ -322,11 +323,12 @@ Namespace IWebCFExplorer
             'Add everything into the dictionary
             For Each item As ListViewItem In View.FileListView.Items
                 ' Column 0 sorts by name alone; other columns sort by subitem text, compared as
-                ' strings, ascending only.
+                ' strings, ascending only. An item without that subitem, such as the new folder,
+                ' sorts as empty text.
                 If e.Column = 0 Then
                     tmpList.Add(item.Text, item)
                 Else
-                    tmpList.Add(item.SubItems(e.Column).Text & "-" & item.Text, item) 'concatenate the item name because a dictionary cannot have the same key twice
+                    tmpList.Add(If(e.Column < item.SubItems.Count, item.SubItems(e.Column).Text, String.Empty) & "-" & item.Text, item) 'concatenate the item name because a dictionary cannot have the same key twice
                 End If
             Next
             'Clear the listview

@@ -73,6 +73,7 @@ Public Class ExplorerJobTests
         Dim up = fx.Presenter.Uploadfile(-1, local)
         Assert.False(up.HasError, up.Status)
         Assert.Equal("uploaded content", File.ReadAllText(Path.Combine(fx.Portal, Path.GetFileName(local))))
+        File.Open(local, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Dispose()
 
         fx.Presenter.BeginGetFilesByFolder(-1)
         Dim uploaded As ListViewItem = fileView.FileListView.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = Path.GetFileName(local))

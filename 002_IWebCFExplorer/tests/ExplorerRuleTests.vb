@@ -87,6 +87,10 @@ Public Class ExplorerRuleTests
         fx.Presenter.BeginGetChildFolders(images)
         Assert.Equal("Images", fx.FindNode("Icons").Parent.Text)
         Assert.Equal(1, images.Nodes.Count)
+        Dim icons As TreeNode = fx.FindNode("Icons")
+        fx.Presenter.PopulateRootFolders()
+        fx.Presenter.BeginGetChildFolders(icons)
+        Assert.Null(fx.FindNode("Icons"))
     End Sub
 
     <Fact>
@@ -99,6 +103,9 @@ Public Class ExplorerRuleTests
         Assert.Equal(New String() {"c.gif", "a.txt", "b.txt"}, fileView.FileListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
         fx.Presenter.ReorderFileList(New ColumnClickEventArgs(0))
         Assert.Equal(New String() {"a.txt", "b.txt", "c.gif"}, fileView.FileListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
+        fileView.FileListView.Items.Add("New Folder")
+        fx.Presenter.ReorderFileList(New ColumnClickEventArgs(1))
+        Assert.Equal(New String() {"c.gif", "New Folder", "a.txt", "b.txt"}, fileView.FileListView.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
     End Sub
 
     <Fact>
