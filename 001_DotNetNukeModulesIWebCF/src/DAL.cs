@@ -154,10 +154,16 @@ public class DAL {
         runTimeSQL.Append("SELECT top 1 ISNULL(Uri, '') as Uri ");
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFConfiguration ");
         IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), null);
-        // This reader is not disposed here, unlike the other readers in this class.
-        if (reader != null) {
-            while (reader.Read()) {
-                str = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["Uri"]));
+        try {
+            if (reader != null) {
+                while (reader.Read()) {
+                    str = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["Uri"]));
+                }
+            }
+        }
+        finally {
+            if (reader != null) {
+                reader.Dispose();
             }
         }
         return str;
@@ -354,8 +360,8 @@ public class DAL {
                 (enumerator as IDisposable).Dispose();
             }
         }
-        // Drops the trailing comma; if either list is empty the IN clause is left empty and the
-        // statement fails in SQL.
+        // Drops the trailing comma. An empty list gives 1 = 1 in place of its IN clause below,
+        // since no row's value is in it.
         if (Operators.CompareString(str, "", false) != 0) {
             str = str.Substring(0, checked(str.Length - 1));
         }
@@ -364,9 +370,7 @@ public class DAL {
             while (enumerator.MoveNext()) {
                 IWEBMethodInfo info2 = enumerator.Current;
                 string name = "@MethodName" + Conversions.ToString(parameters.Count);
-                // Quotes are stripped from names, so a name with a quote never matches its stored
-                // form and that row is deleted.
-                parameters.Add(new SqlParameter(name, info2.MethodName.Replace("'", "")));
+                parameters.Add(new SqlParameter(name, info2.MethodName));
                 str2 = str2 + name + ",";
             }
             enumerator.Dispose();
@@ -377,8 +381,8 @@ public class DAL {
         runTimeSQL = new StringBuilder();
         runTimeSQL.Append("Delete ");
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFMethods ");
-        runTimeSQL.Append("Where PortalID not in (" + str + ") ");
-        runTimeSQL.Append("Or MethodName not in (" + str2 + ")");
+        runTimeSQL.Append(str == "" ? "Where 1 = 1 " : "Where PortalID not in (" + str + ") ");
+        runTimeSQL.Append(str2 == "" ? "Or 1 = 1" : "Or MethodName not in (" + str2 + ")");
         DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), parameters.ToArray());
     }
 
