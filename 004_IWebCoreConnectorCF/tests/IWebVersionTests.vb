@@ -49,6 +49,12 @@ Public Class IWebVersionTests
         Assert.True(IWebVersion.CheckVersion(20105))
         Assert.True(IWebVersion.CheckVersion(10000))
         Assert.False(IWebVersion.CheckVersion(20106))
+        IWebCFService.PortalService.Version = "3.0"
+        Try
+            Assert.True(IWebVersion.CheckVersion(20105))
+        Finally
+            IWebCFService.PortalService.Version = "02.01.05"
+        End Try
         form.txtAddress.Text = "127.0.0.1:" & FreePort() & "/iwebcf"
         Assert.False(IWebVersion.CheckVersion(1))
     End Sub

@@ -12,7 +12,7 @@ Imports IWebCFExplorer.IWebCF
 Public Class PortalService
     Implements IWebCoreService, IWebFileManager, IWebFileTransferManager
 
-    Public Const Version As String = "02.01.05"
+    Public Shared Version As String = "02.01.05"
 
     Private ReadOnly root As String
     Private ReadOnly user As String

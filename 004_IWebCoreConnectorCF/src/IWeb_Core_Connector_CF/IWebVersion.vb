@@ -24,13 +24,13 @@ Public Class IWebVersion
 
         Try
 
-            ' Any exception below leaves this False, so an empty or too long digit string reports
-            ' False.
+            ' Any exception below leaves this False, so a too long digit string reports False.
             CheckVersion = False
 
-            ' True when the server number is at least VersionToCheck: server "1.2.3" gives 123, so
-            ' 124 returns False and 123 returns True.
-            If VersionToCheck > CInt(Regex.Replace(ws.GetVersion(IWebAuthentication.AttachCredentials), "\D", "")) Then
+            ' True when the server number is at least VersionToCheck. Each part of the server's
+            ' version counts as two digits and a missing part as 00: "02.01.05" gives 20105 and
+            ' "3.0" gives 30000, so 30001 returns False and 30000 returns True.
+            If VersionToCheck > CInt(Regex.Replace(Regex.Replace(ws.GetVersion(IWebAuthentication.AttachCredentials), "\d+", Function(m) m.Value.PadLeft(2, "0"c)), "\D", "").PadRight(6, "0"c)) Then
                 Return False
             Else
                 Return True
