@@ -1,13 +1,8 @@
 namespace DotNetNuke.Modules.IWebCF;
 using System;
-using System.Configuration;
 using System.Data;
 using System.Data.SqlClient;
-using System.Diagnostics;
-using System.Runtime.CompilerServices;
-using DotNetNuke;
 using DotNetNuke.Data;
-using DotNetNuke.Framework.Providers;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 using System.Text;
@@ -17,32 +12,27 @@ using System.Text;
 /// data provider, which fills in the {databaseOwner} and {objectQualifier} table-name tokens.
 /// </summary>
 public class DAL {
-    [DebuggerNonUserCode()]
-    public DAL() {
-    }
-
     /// <summary>
     /// Counts the rows matching the site and setting key, so callers can decide between insert and
     /// update; returns 0 when none exist.
     /// </summary>
     public static int CheckIWebSettings(int PortalID, string SettingID) {
-        int num = 0;
-        IWebInfo args = new IWebInfo();
+        int count = 0;
         StringBuilder runTimeSQL = new StringBuilder();
         runTimeSQL.Append("SELECT Setting FROM {objectQualifier}IWebCFSettings ");
         runTimeSQL.Append("WHERE ");
         runTimeSQL.Append("(PortalID = @PortalID) ");
         runTimeSQL.Append("AND ");
         runTimeSQL.Append("(SettingID = @SettingID) ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter2 = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
-        parameter.Value = PortalID;
-        parameter2.Value = SettingID;
-        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2 });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter settingIDParameter = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
+        portalIDParameter.Value = PortalID;
+        settingIDParameter.Value = SettingID;
+        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, settingIDParameter });
         try {
             while (reader.Read()) {
                 // Checked addition throws on overflow instead of wrapping to a negative count.
-                num = checked(num + 1);
+                count = checked(count + 1);
             }
         }
         finally {
@@ -50,7 +40,7 @@ public class DAL {
                 reader.Dispose();
             }
         }
-        return num;
+        return count;
     }
 
     /// <summary>
@@ -65,14 +55,14 @@ public class DAL {
         runTimeSQL.Append("(PortalID = @PortalID) ");
         runTimeSQL.Append("AND ");
         runTimeSQL.Append("(SettingID = @SettingID) ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter2 = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
-        parameter.Value = PortalID;
-        parameter2.Value = SettingID;
-        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2 });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter settingIDParameter = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
+        portalIDParameter.Value = PortalID;
+        settingIDParameter.Value = SettingID;
+        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, settingIDParameter });
         try {
             while (reader.Read()) {
-                info.Setting = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["Setting"]));
+                info.Setting = Convert.ToString(reader["Setting"]);
             }
         }
         finally {
@@ -96,15 +86,15 @@ public class DAL {
         runTimeSQL.Append("(SettingID = @SettingID) ");
         runTimeSQL.Append("AND ");
         runTimeSQL.Append("(Setting = @Setting) ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter2 = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
-        // Values longer than 100 characters are cut by the parameter size, so a long setting may
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter settingIDParameter = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
+        // Values longer than 100 characters are cut by the portalIDParameter size, so a long setting may
         // not match the stored row.
-        SqlParameter parameter3 = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
-        parameter.Value = colIWebInfo.PortalID;
-        parameter2.Value = colIWebInfo.SettingID;
-        parameter3.Value = colIWebInfo.Setting;
-        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2, parameter3 });
+        SqlParameter settingParameter = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
+        portalIDParameter.Value = colIWebInfo.PortalID;
+        settingIDParameter.Value = colIWebInfo.SettingID;
+        settingParameter.Value = colIWebInfo.Setting;
+        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, settingIDParameter, settingParameter });
     }
 
     /// <summary>
@@ -117,13 +107,13 @@ public class DAL {
         runTimeSQL.Append("(PortalID, SettingID, Setting) ");
         runTimeSQL.Append("VALUES ");
         runTimeSQL.Append("(@PortalID,@SettingID,@Setting) ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter2 = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
-        SqlParameter parameter3 = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
-        parameter.Value = colIWebInfo.PortalID;
-        parameter2.Value = colIWebInfo.SettingID;
-        parameter3.Value = colIWebInfo.Setting;
-        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2, parameter3 });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter settingIDParameter = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
+        SqlParameter settingParameter = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
+        portalIDParameter.Value = colIWebInfo.PortalID;
+        settingIDParameter.Value = colIWebInfo.SettingID;
+        settingParameter.Value = colIWebInfo.Setting;
+        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, settingIDParameter, settingParameter });
     }
 
     /// <summary>
@@ -135,13 +125,13 @@ public class DAL {
         runTimeSQL.Append("SET Setting = @Setting ");
         runTimeSQL.Append("WHERE ");
         runTimeSQL.Append("(PortalID = @PortalID) AND (SettingID = @SettingID) ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter2 = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
-        SqlParameter parameter3 = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
-        parameter.Value = colIWebInfo.PortalID;
-        parameter2.Value = colIWebInfo.SettingID;
-        parameter3.Value = colIWebInfo.Setting;
-        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2, parameter3 });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter settingIDParameter = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
+        SqlParameter settingParameter = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
+        portalIDParameter.Value = colIWebInfo.PortalID;
+        settingIDParameter.Value = colIWebInfo.SettingID;
+        settingParameter.Value = colIWebInfo.Setting;
+        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, settingIDParameter, settingParameter });
     }
 
     /// <summary>
@@ -149,7 +139,7 @@ public class DAL {
     /// the column is null.
     /// </summary>
     public static string WCF_Setting() {
-        string str = "";
+        string uri = "";
         StringBuilder runTimeSQL = new StringBuilder();
         runTimeSQL.Append("SELECT top 1 ISNULL(Uri, '') as Uri ");
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFConfiguration ");
@@ -157,7 +147,7 @@ public class DAL {
         try {
             if (reader != null) {
                 while (reader.Read()) {
-                    str = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["Uri"]));
+                    uri = Convert.ToString(reader["Uri"]);
                 }
             }
         }
@@ -166,7 +156,7 @@ public class DAL {
                 reader.Dispose();
             }
         }
-        return str;
+        return uri;
     }
 
     /// <summary>
@@ -181,10 +171,10 @@ public class DAL {
         runTimeSQL.Append("INSERT INTO {databaseOwner}{objectQualifier}IWebCFConfiguration ");
         runTimeSQL.Append("(Uri) ");
         runTimeSQL.Append(" VALUES (@Uri) ");
-        SqlParameter parameter = new SqlParameter("@Uri", SqlDbType.NVarChar, 500);
-        // Trimmed to 500 characters to match the column size; a null argument stays null.
-        parameter.Value = Strings.Left(strSetting, 500);
-        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter });
+        SqlParameter uriParameter = new SqlParameter("@Uri", SqlDbType.NVarChar, 500);
+        // Trimmed to 500 characters to match the column size; a null argument is stored as empty text.
+        uriParameter.Value = Strings.Left(strSetting, 500);
+        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { uriParameter });
     }
 
     /// <summary>
@@ -197,13 +187,13 @@ public class DAL {
         runTimeSQL.Append("SET SecuritySetting = @SecuritySetting ");
         runTimeSQL.Append("Where (PortalID = @PortalID) ");
         runTimeSQL.Append("AND (MethodName = @MethodName) ");
-        SqlParameter parameter = new SqlParameter("@SecuritySetting", SqlDbType.NVarChar, 100);
-        SqlParameter parameter2 = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter3 = new SqlParameter("@MethodName", SqlDbType.NVarChar, 150);
-        parameter.Value = SecuritySetting;
-        parameter2.Value = PortalID;
-        parameter3.Value = MethodName;
-        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2, parameter3 });
+        SqlParameter securitySettingParameter = new SqlParameter("@SecuritySetting", SqlDbType.NVarChar, 100);
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter methodNameParameter = new SqlParameter("@MethodName", SqlDbType.NVarChar, 150);
+        securitySettingParameter.Value = SecuritySetting;
+        portalIDParameter.Value = PortalID;
+        methodNameParameter.Value = MethodName;
+        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { securitySettingParameter, portalIDParameter, methodNameParameter });
     }
 
     /// <summary>
@@ -217,23 +207,23 @@ public class DAL {
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFMethods ");
         runTimeSQL.Append("WHERE PortalID = @PortalID ");
         runTimeSQL.Append("AND MethodName = @MethodName ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter2 = new SqlParameter("@MethodName", SqlDbType.NVarChar, 150);
-        parameter.Value = PortalID;
-        parameter2.Value = MethodName;
-        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter2 });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter methodNameParameter = new SqlParameter("@MethodName", SqlDbType.NVarChar, 150);
+        portalIDParameter.Value = PortalID;
+        methodNameParameter.Value = MethodName;
+        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, methodNameParameter });
         try {
             while (reader.Read()) {
-                info.MethodName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodName"]));
+                info.MethodName = Convert.ToString(reader["MethodName"]);
                 // PortalID goes through a string before integer conversion; a null column would
                 // fail here.
-                info.Portal = Conversions.ToInteger(Convert.ToString(RuntimeHelpers.GetObjectValue(reader["PortalID"])));
-                info.MethodDescription = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodDescription"]));
-                info.SecuritySetting = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["SecuritySetting"]));
-                info.CompanyName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["CompanyName"]));
-                info.ApplicationName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["ApplicationName"]));
-                info.FirstGrouping = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["FirstGrouping"]));
-                info.SecondGrouping = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["SecondGrouping"]));
+                info.Portal = Conversions.ToInteger(Convert.ToString(reader["PortalID"]));
+                info.MethodDescription = Convert.ToString(reader["MethodDescription"]);
+                info.SecuritySetting = Convert.ToString(reader["SecuritySetting"]);
+                info.CompanyName = Convert.ToString(reader["CompanyName"]);
+                info.ApplicationName = Convert.ToString(reader["ApplicationName"]);
+                info.FirstGrouping = Convert.ToString(reader["FirstGrouping"]);
+                info.SecondGrouping = Convert.ToString(reader["SecondGrouping"]);
             }
         }
         finally {
@@ -257,14 +247,14 @@ public class DAL {
         try {
             while (reader.Read()) {
                 IWEBMethodInfo item = new IWEBMethodInfo();
-                item.MethodName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodName"]));
-                item.Portal = Conversions.ToInteger(Convert.ToString(RuntimeHelpers.GetObjectValue(reader["PortalID"])));
-                item.MethodDescription = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodDescription"]));
-                item.SecuritySetting = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["SecuritySetting"]));
-                item.CompanyName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["CompanyName"]));
-                item.ApplicationName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["ApplicationName"]));
-                item.FirstGrouping = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["FirstGrouping"]));
-                item.SecondGrouping = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["SecondGrouping"]));
+                item.MethodName = Convert.ToString(reader["MethodName"]);
+                item.Portal = Conversions.ToInteger(Convert.ToString(reader["PortalID"]));
+                item.MethodDescription = Convert.ToString(reader["MethodDescription"]);
+                item.SecuritySetting = Convert.ToString(reader["SecuritySetting"]);
+                item.CompanyName = Convert.ToString(reader["CompanyName"]);
+                item.ApplicationName = Convert.ToString(reader["ApplicationName"]);
+                item.FirstGrouping = Convert.ToString(reader["FirstGrouping"]);
+                item.SecondGrouping = Convert.ToString(reader["SecondGrouping"]);
                 list.Add(item);
             }
         }
@@ -286,11 +276,11 @@ public class DAL {
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFMethods ");
         // The site number is an int, so the text built into the query can only hold digits and a
         // sign.
-        runTimeSQL.Append("Where PortalID = " + Conversions.ToString(Portal) + " ");
+        runTimeSQL.Append("Where PortalID = " + Portal + " ");
         IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), null);
         try {
             while (reader.Read()) {
-                list.Add(Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodName"])));
+                list.Add(Convert.ToString(reader["MethodName"]));
             }
         }
         finally {
@@ -311,20 +301,20 @@ public class DAL {
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFMethods ");
         runTimeSQL.Append("WHERE PortalID = @PortalID ");
         runTimeSQL.Append("ORDER BY PortalID, MethodName ");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        parameter.Value = PortalID;
-        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        portalIDParameter.Value = PortalID;
+        IDataReader reader = DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter });
         try {
             while (reader.Read()) {
                 IWEBMethodInfo item = new IWEBMethodInfo();
-                item.MethodName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodName"]));
-                item.Portal = Conversions.ToInteger(Convert.ToString(RuntimeHelpers.GetObjectValue(reader["PortalID"])));
-                item.MethodDescription = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["MethodDescription"]));
-                item.SecuritySetting = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["SecuritySetting"]));
-                item.CompanyName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["CompanyName"]));
-                item.ApplicationName = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["ApplicationName"]));
-                item.FirstGrouping = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["FirstGrouping"]));
-                item.SecondGrouping = Convert.ToString(RuntimeHelpers.GetObjectValue(reader["SecondGrouping"]));
+                item.MethodName = Convert.ToString(reader["MethodName"]);
+                item.Portal = Conversions.ToInteger(Convert.ToString(reader["PortalID"]));
+                item.MethodDescription = Convert.ToString(reader["MethodDescription"]);
+                item.SecuritySetting = Convert.ToString(reader["SecuritySetting"]);
+                item.CompanyName = Convert.ToString(reader["CompanyName"]);
+                item.ApplicationName = Convert.ToString(reader["ApplicationName"]);
+                item.FirstGrouping = Convert.ToString(reader["FirstGrouping"]);
+                item.SecondGrouping = Convert.ToString(reader["SecondGrouping"]);
                 list.Add(item);
             }
         }
@@ -342,47 +332,34 @@ public class DAL {
     /// </summary>
     public static void RemoveEntries(Array PortalsOnServer, System.Collections.Generic.List<IWEBMethodInfo> colAssemblies) {
         StringBuilder runTimeSQL;
-        string str = "";
-        string str2 = "";
-        string str3 = "";
+        string portalParameterNames = "";
+        string methodParameterNames = "";
         System.Collections.Generic.List<IDataParameter> parameters = new System.Collections.Generic.List<IDataParameter>();
-        {
-            var enumerator = PortalsOnServer.GetEnumerator();
-            while (enumerator.MoveNext()) {
-                str3 = Conversions.ToString(enumerator.Current);
-                // Names use the running parameter count, so site and method parameters never
-                // collide, e.g. @PortalID0, @PortalID1, then @MethodName2.
-                string name = "@PortalID" + Conversions.ToString(parameters.Count);
-                parameters.Add(new SqlParameter(name, str3));
-                str = str + name + ",";
-            }
-            if (enumerator as IDisposable != null) {
-                (enumerator as IDisposable).Dispose();
-            }
+        foreach (object portal in PortalsOnServer) {
+            // Names use the running parameter count, so site and method parameters never
+            // collide, e.g. @PortalID0, @PortalID1, then @MethodName2.
+            string name = "@PortalID" + parameters.Count;
+            parameters.Add(new SqlParameter(name, Conversions.ToString(portal)));
+            portalParameterNames = portalParameterNames + name + ",";
         }
         // Drops the trailing comma. An empty list gives 1 = 1 in place of its IN clause below,
         // since no row's value is in it.
-        if (Operators.CompareString(str, "", false) != 0) {
-            str = str.Substring(0, checked(str.Length - 1));
+        if (portalParameterNames != "") {
+            portalParameterNames = portalParameterNames.Substring(0, portalParameterNames.Length - 1);
         }
-        {
-            System.Collections.Generic.List<IWEBMethodInfo>.Enumerator enumerator = colAssemblies.GetEnumerator();
-            while (enumerator.MoveNext()) {
-                IWEBMethodInfo info2 = enumerator.Current;
-                string name = "@MethodName" + Conversions.ToString(parameters.Count);
-                parameters.Add(new SqlParameter(name, info2.MethodName));
-                str2 = str2 + name + ",";
-            }
-            enumerator.Dispose();
+        foreach (IWEBMethodInfo method in colAssemblies) {
+            string name = "@MethodName" + parameters.Count;
+            parameters.Add(new SqlParameter(name, method.MethodName));
+            methodParameterNames = methodParameterNames + name + ",";
         }
-        if (Operators.CompareString(str2, "", false) != 0) {
-            str2 = str2.Substring(0, checked(str2.Length - 1));
+        if (methodParameterNames != "") {
+            methodParameterNames = methodParameterNames.Substring(0, methodParameterNames.Length - 1);
         }
         runTimeSQL = new StringBuilder();
         runTimeSQL.Append("Delete ");
         runTimeSQL.Append("FROM {databaseOwner}{objectQualifier}IWebCFMethods ");
-        runTimeSQL.Append(str == "" ? "Where 1 = 1 " : "Where PortalID not in (" + str + ") ");
-        runTimeSQL.Append(str2 == "" ? "Or 1 = 1" : "Or MethodName not in (" + str2 + ")");
+        runTimeSQL.Append(portalParameterNames == "" ? "Where 1 = 1 " : "Where PortalID not in (" + portalParameterNames + ") ");
+        runTimeSQL.Append(methodParameterNames == "" ? "Or 1 = 1" : "Or MethodName not in (" + methodParameterNames + ")");
         DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), parameters.ToArray());
     }
 
@@ -395,22 +372,22 @@ public class DAL {
         runTimeSQL.Append("INSERT INTO {databaseOwner}{objectQualifier}IWebCFMethods ");
         runTimeSQL.Append("(PortalID, MethodName, MethodDescription, SecuritySetting, CompanyName, ApplicationName, FirstGrouping, SecondGrouping) ");
         runTimeSQL.Append("VALUES (@PortalID,@MethodName,@MethodDescription,@SecuritySetting,@CompanyName,@ApplicationName,@FirstGrouping,@SecondGrouping)");
-        SqlParameter parameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
-        SqlParameter parameter10 = new SqlParameter("@MethodName", SqlDbType.NVarChar, 150);
-        SqlParameter parameter9 = new SqlParameter("@SecuritySetting", SqlDbType.NVarChar, 100);
-        SqlParameter parameter8 = new SqlParameter("@CompanyName", SqlDbType.NVarChar, 100);
-        SqlParameter parameter7 = new SqlParameter("@ApplicationName", SqlDbType.NVarChar, 100);
-        SqlParameter parameter6 = new SqlParameter("@FirstGrouping", SqlDbType.NVarChar, 100);
-        SqlParameter parameter5 = new SqlParameter("@SecondGrouping", SqlDbType.NVarChar, 100);
-        SqlParameter parameter4 = new SqlParameter("@MethodDescription", SqlDbType.NVarChar, 100);
-        parameter.Value = objIWEBMethodInfo.Portal;
-        parameter10.Value = objIWEBMethodInfo.MethodName;
-        parameter9.Value = objIWEBMethodInfo.SecuritySetting;
-        parameter8.Value = objIWEBMethodInfo.CompanyName;
-        parameter7.Value = objIWEBMethodInfo.ApplicationName;
-        parameter6.Value = objIWEBMethodInfo.FirstGrouping;
-        parameter5.Value = objIWEBMethodInfo.SecondGrouping;
-        parameter4.Value = objIWEBMethodInfo.MethodDescription;
-        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { parameter, parameter10, parameter4, parameter9, parameter8, parameter7, parameter6, parameter5 });
+        SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
+        SqlParameter methodNameParameter = new SqlParameter("@MethodName", SqlDbType.NVarChar, 150);
+        SqlParameter securitySettingParameter = new SqlParameter("@SecuritySetting", SqlDbType.NVarChar, 100);
+        SqlParameter companyNameParameter = new SqlParameter("@CompanyName", SqlDbType.NVarChar, 100);
+        SqlParameter applicationNameParameter = new SqlParameter("@ApplicationName", SqlDbType.NVarChar, 100);
+        SqlParameter firstGroupingParameter = new SqlParameter("@FirstGrouping", SqlDbType.NVarChar, 100);
+        SqlParameter secondGroupingParameter = new SqlParameter("@SecondGrouping", SqlDbType.NVarChar, 100);
+        SqlParameter methodDescriptionParameter = new SqlParameter("@MethodDescription", SqlDbType.NVarChar, 100);
+        portalIDParameter.Value = objIWEBMethodInfo.Portal;
+        methodNameParameter.Value = objIWEBMethodInfo.MethodName;
+        securitySettingParameter.Value = objIWEBMethodInfo.SecuritySetting;
+        companyNameParameter.Value = objIWEBMethodInfo.CompanyName;
+        applicationNameParameter.Value = objIWEBMethodInfo.ApplicationName;
+        firstGroupingParameter.Value = objIWEBMethodInfo.FirstGrouping;
+        secondGroupingParameter.Value = objIWEBMethodInfo.SecondGrouping;
+        methodDescriptionParameter.Value = objIWEBMethodInfo.MethodDescription;
+        DataProvider.Instance().ExecuteSQL(runTimeSQL.ToString(), new IDataParameter[] { portalIDParameter, methodNameParameter, methodDescriptionParameter, securitySettingParameter, companyNameParameter, applicationNameParameter, firstGroupingParameter, secondGroupingParameter });
     }
 }

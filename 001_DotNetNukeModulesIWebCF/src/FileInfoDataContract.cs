@@ -3,8 +3,6 @@ namespace DotNetNuke.Modules.IWebCF;
 using System;
 using System.Runtime.Serialization;
 using DotNetNuke.Services.FileSystem;
-using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 
 /// <summary>
 /// Serializable file description for service clients, backed by a file-system FileInfo that holds
@@ -12,21 +10,17 @@ using Microsoft.VisualBasic.CompilerServices;
 /// </summary>
 [DataContract(), Serializable()]
 public class FileInfoDataContract : IWebFileInfo {
-    private FileInfo info;
-    private DateTime lastModifiedField;
+    private FileInfo info = new FileInfo();
+    // Defaults to the current time; only the constructor taking a FileInfo reads a file's time.
+    private DateTime lastModifiedField = DateTime.Now;
 
     public FileInfoDataContract() {
-        info = new FileInfo();
-        // Defaults to the current time, since no file is read by this constructor.
-        lastModifiedField = DateAndTime.Now;
     }
 
     /// <summary>
     /// Fills only folder, file id and name; other wrapped fields keep their defaults.
     /// </summary>
     public FileInfoDataContract(int folderId, int fileId, string fileName) {
-        info = new FileInfo();
-        lastModifiedField = DateAndTime.Now;
         info.FolderId = folderId;
         info.FileId = fileId;
         info.FileName = fileName;
@@ -37,8 +31,6 @@ public class FileInfoDataContract : IWebFileInfo {
     /// modified time comes from the file on disk.
     /// </summary>
     public FileInfoDataContract(FileInfo info) {
-        this.info = new FileInfo();
-        lastModifiedField = DateAndTime.Now;
         this.info = info;
         // GetLastWriteTime gives a fixed 1601 date rather than throwing when the file is missing.
         this.LastModified = System.IO.File.GetLastWriteTime(this.info.PhysicalPath);

@@ -2,7 +2,6 @@ namespace DotNetNuke.Modules.IWebCF;
 
 using System;
 using DotNetNuke.Services.FileSystem;
-using Microsoft.VisualBasic.CompilerServices;
 using System.Runtime.Serialization;
 
 /// <summary>
@@ -11,17 +10,13 @@ using System.Runtime.Serialization;
 /// </summary>
 [DataContract(), Serializable()]
 public class FolderInfoDataContract : IWebFolderInfo {
-    private FolderInfo info;
-    private string folderNameField;
+    private FolderInfo info = new FolderInfo();
+    private string folderNameField = string.Empty;
 
     public FolderInfoDataContract() {
-        info = new FolderInfo();
-        folderNameField = string.Empty;
     }
 
     public FolderInfoDataContract(int id, string name) {
-        info = new FolderInfo();
-        folderNameField = string.Empty;
         info.FolderID = id;
         folderNameField = name;
     }
@@ -31,8 +26,6 @@ public class FolderInfoDataContract : IWebFolderInfo {
     /// rather than copied.
     /// </summary>
     public FolderInfoDataContract(FolderInfo info) {
-        this.info = new FolderInfo();
-        folderNameField = string.Empty;
         this.info = info;
     }
 

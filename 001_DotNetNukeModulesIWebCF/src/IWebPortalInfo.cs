@@ -1,10 +1,5 @@
 namespace DotNetNuke.Modules.IWebCF;
 
-using System.Runtime.CompilerServices;
-using DotNetNuke;
-using DotNetNuke.Data;
-using DotNetNuke.Framework.Providers;
-using Microsoft.VisualBasic.CompilerServices;
 
 /// <summary>
 /// Pairs a site number with its name; the property is spelled PotalName.
