@@ -2,7 +2,7 @@ Imports System.IO
 Imports IWebCFExplorer
 
 ''' <summary>
-''' The rules, branches and error paths the Explorer's jobs rest on.
+''' The rules, branches and error paths the Explorer's features rest on.
 ''' </summary>
 <Collection("Explorer")>
 Public Class ExplorerRuleTests

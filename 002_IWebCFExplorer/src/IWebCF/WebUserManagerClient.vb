@@ -158,6 +158,26 @@ Namespace IWebCFExplorer.IWebCF
         End Property
     End Class
     
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "3.0.0.0")>  _
+    Public Class GetUserCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        
+        Private results() As Object
+        
+        Public Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        
+        Public ReadOnly Property Result() As UserInfoDataContract
+            Get
+                Me.RaiseExceptionIfNecessary
+                Return CType(Me.results(0),UserInfoDataContract)
+            End Get
+        End Property
+    End Class
+    
     ''' <summary>
     ''' Proxy for the user-management contract. The typed overloads wrap arguments into the message
     ''' classes and unwrap Value from the replies. The Async methods raise completion events through

@@ -2,10 +2,10 @@ Imports System.IO
 Imports IWebCFExplorer
 
 ''' <summary>
-''' One test a job of IWebCF Explorer, through its forms and presenter against the service stand-in.
+''' One test for each feature of IWebCF Explorer, through its forms and presenter against the service stand-in.
 ''' </summary>
 <Collection("Explorer")>
-Public Class ExplorerJobTests
+Public Class ExplorerFeatureTests
     Private ReadOnly fx As ExplorerFixture
     Private ReadOnly fileView As FileManagerView
 
