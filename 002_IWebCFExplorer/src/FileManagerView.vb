@@ -23,7 +23,7 @@ Public Class FileManagerView
     Private Sub FolderTreeView_NodeMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles FolderTreeView.NodeMouseClick
 
         presenter.BeginGetChildFolders(e.Node)
-        presenter.BeginGetFilesByFolder(Convert.ToInt32((e.Node.Tag)))
+        presenter.BeginGetFilesByFolder(Convert.ToInt32(e.Node.Tag))
 
         ' Clicking a node with the right button does not select it, so selecting it here makes the
         ' upload target match the clicked node.

@@ -455,7 +455,7 @@ Namespace IWebCFExplorer
                 Dim maxLength As Integer = 400
                 ' Caps the message box text at 400 characters: a 1000-character status shows its
                 ' first 400, a 50-character one shows all 50.
-                maxLength = Integer.Parse(IIf(status.Length > 400, 400, status.Length).ToString)
+                maxLength = Math.Min(status.Length, maxLength)
                 MessageBox.Show(status.Substring(0, maxLength), "An Error Occured.", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
             End If
             If Not String.IsNullOrEmpty(status) Then

@@ -7,16 +7,16 @@ Public Class IWebAuthentication
 
     Public Shared Function AttachCredentials() As IWebAuthenticationHeader
 
-        Dim ahTmp As New IWebAuthenticationHeader
+        Dim header As New IWebAuthenticationHeader
 
         ' CInt conversion of the portal box throws when the text is not a number.
-        ahTmp.PortalID = IWeb_Form.txtPortal.Text
-        ahTmp.Username = IWeb_Form.txtUsername.Text
-        ahTmp.Password = IWeb_Form.Password
+        header.PortalID = IWeb_Form.txtPortal.Text
+        header.Username = IWeb_Form.txtUsername.Text
+        header.Password = IWeb_Form.Password
         ' Checked becomes the text True or False, since Encrypted is a string.
-        ahTmp.Encrypted = IWeb_Form.chkEncrypted.Checked
+        header.Encrypted = IWeb_Form.chkEncrypted.Checked
 
-        Return ahTmp
+        Return header
 
     End Function
 End Class

@@ -5,22 +5,22 @@ Namespace IWeb_Core_Connector_CF
 Public Class IWebVersion
 
     Public Shared Function GetVersion() As IWebVersion_Info
-        Using ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWebCFExplorer.IWebCF.WebCoreServiceClient)("CoreService")
+        Using ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of WebCoreServiceClient)("CoreService")
 
-            Dim VerInfoTmp As New IWebVersion_Info
+            Dim versionInfo As New IWebVersion_Info
 
-            VerInfoTmp.VersionName = ws.GetVersion(IWebAuthentication.AttachCredentials)
+            versionInfo.VersionName = ws.GetVersion(IWebAuthentication.AttachCredentials)
             ' Only digits survive, so "1.2.3" gives "123".
-            VerInfoTmp.VersionNumber = (Regex.Replace(VerInfoTmp.VersionName, "\D", ""))
+            versionInfo.VersionNumber = Regex.Replace(versionInfo.VersionName, "\D", "")
 
-            Return VerInfoTmp
+            Return versionInfo
 
         End Using
     End Function
 
     Public Shared Function CheckVersion(ByVal VersionToCheck As Integer) As Boolean
 
-        Dim ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of IWebCFExplorer.IWebCF.WebCoreServiceClient)("CoreService")
+        Dim ws As WebCoreServiceClient = IWeb_Form.Factory.GetProxy(Of WebCoreServiceClient)("CoreService")
 
         Try
 
