@@ -88,7 +88,7 @@ public class DAL {
         runTimeSQL.Append("(Setting = @Setting) ");
         SqlParameter portalIDParameter = new SqlParameter("@PortalID", SqlDbType.Int, 4);
         SqlParameter settingIDParameter = new SqlParameter("@SettingID", SqlDbType.NVarChar, 100);
-        // Values longer than 100 characters are cut by the portalIDParameter size, so a long setting may
+        // Values longer than 100 characters are cut by the parameter size, so a long setting may
         // not match the stored row.
         SqlParameter settingParameter = new SqlParameter("@Setting", SqlDbType.NVarChar, 100);
         portalIDParameter.Value = colIWebInfo.PortalID;
